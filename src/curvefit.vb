@@ -163,7 +163,7 @@ Module curvefit
             Dim table As New Rectangle(40, 0, 860, 360)
             dr.DrawRectangle(Pens.Black, table)
             dr.DrawString("吸光度(OD)", f1, Brushes.Red, 40, 10)
-            dr.DrawString("浓度(" & .uni & ")", f1, Brushes.Red, 780, 340)
+            dr.DrawString("浓度(" & .Unit & ")", f1, Brushes.Red, 780, 340)
             If ns = 0 Then
                 dr.DrawLines(Pens.Red, p)
             ElseIf ns = 1 Then

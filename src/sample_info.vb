@@ -39,7 +39,7 @@ Public Class sample_info
                 DataGridView1.Item(m, l).Value = Result.info(l, m)
             Next
         Next
-        TextBox3.Text = Result.uni
+        TextBox3.Text = Result.Unit
     End Sub
 
 
@@ -119,7 +119,7 @@ Public Class sample_info
         For i = 0 To 7
             For j = 0 To 11
                 Result.info(i, j) = DataGridView1.Item(j, i).Value
-                Result.uni = TextBox3.Text
+                Result.Unit = TextBox3.Text
                 ' A cleared cell holds Nothing, which equals "" here, so it turns white on the
                 ' results grid.
                 If DataGridView1.Item(j, i).Value <> "" Then
