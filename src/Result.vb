@@ -625,6 +625,7 @@ Public Class Result
             Dim str, ketr As String
             str = SaveFileDialog1.FileName
             iSw = New System.IO.StreamWriter(str, False)
+            iSw.NewLine = vbNewLine
             Dim k As Integer = 0
             Dim td As String
 
@@ -641,6 +642,7 @@ Public Class Result
             ketr = Md5hash_String(fileRead.ReadToEnd)
             fileRead.Close()
             iSw = New System.IO.StreamWriter(str, True)
+            iSw.NewLine = vbNewLine
             iSw.WriteLine(ketr)
             iSw.Flush()
             iSw.Close()
