@@ -741,6 +741,10 @@ Public Class Result
 
     End Sub
 
+    Private Sub 关于ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 关于ToolStripMenuItem.Click
+        MsgBox("mELISA" & vbCrLf & "版本：" & GetType(Result).Assembly.GetName().Version.ToString())
+    End Sub
+
     Private Sub 刷新ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 刷新ToolStripMenuItem.Click
         results()
     End Sub
