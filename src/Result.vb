@@ -662,11 +662,10 @@ Public Class Result
         Else
             s = s.Replace(Chr(13) & Chr(10), Chr(10))
             s = s.Replace(Chr(13), Chr(10))
-            s.TrimEnd(Chr(10))
+            s = s.TrimEnd(Chr(10))
 
             Dim rows() As String = s.Split(Chr(10))
             Dim cellArrs() As String
-            ReDim Preserve rows(rows.Length - 2)
             Dim maxRowsCanPaste, maxColumnsCanPaste As Byte
             ' 取得能粘多少行  
             If rows.Length <= (8 - dgv.CurrentCell.RowIndex) Then

@@ -75,6 +75,11 @@ Module Ui
         Return said
     End Function
 
+    ''' <summary>Raises a control's event as a key press or click would, through its protected On... method.</summary>
+    Public Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
     ''' <summary>Types path into a file dialog's name box and presses its Open or Save button.</summary>
     Public Sub Choose(ByVal dialog As FileDialog, ByVal path As String)
         Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
