@@ -750,9 +750,10 @@ Public Class Result
 
     Private Sub DataGridView3_SortCompare(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewSortCompareEventArgs) Handles DataGridView3.SortCompare
         If IsNumeric(e.CellValue1) And IsNumeric(e.CellValue2) Then
-            If Convert.ToInt64(e.CellValue1) - Convert.ToInt64(e.CellValue2) > 0 Then
+            e.Handled = True
+            If Convert.ToDouble(e.CellValue1) - Convert.ToDouble(e.CellValue2) > 0 Then
                 e.SortResult = 1
-            ElseIf Convert.ToInt64(e.CellValue1) - Convert.ToInt64(e.CellValue2) < 0 Then
+            ElseIf Convert.ToDouble(e.CellValue1) - Convert.ToDouble(e.CellValue2) < 0 Then
                 e.SortResult = -1 '返回-1时排在前面
             Else
                 e.SortResult = 0 '相等
