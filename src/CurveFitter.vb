@@ -141,8 +141,8 @@ Module CurveFitter
             Next s
         Next i
         ' The last two rows set the second derivative to zero at both end knots, which gives a
-        ' natural spline.
-        For s = 0 To 3
+        ' natural spline. Only the x³ and x² columns have a second derivative.
+        For s = 0 To 1
             b(4 * e - 2, s) = (3 - s) * (3 - s - 1) * XY(0, 0) ^ (1 - s)
             b(4 * e - 1, 4 * e - 4 + s) = (3 - s) * (3 - s - 1) * XY(0, e) ^ (1 - s)
         Next s
@@ -150,8 +150,8 @@ Module CurveFitter
         b(4 * e - 1, 4 * e) = 0
         a = fangchengzu(b)
         wfcz = a.Length
-        ReDim c(3, wfcz / 4)
-        For w = 0 To wfcz / 4
+        ReDim c(3, wfcz / 4 - 1)
+        For w = 0 To wfcz / 4 - 1
             For j = 0 To 3
                 ' c(j, w) is the coefficient of x^(3-j) on interval w, in absolute x rather
                 ' than an offset from the knot.
@@ -237,7 +237,7 @@ Module CurveFitter
             jl(0) = -x(2) / (3 * x(3))
         Else
             If dlt > 0 Then
-                If Y1 > 0 And Y2 > 0 Then
+                If Y1 >= 0 And Y2 >= 0 Then
                     ' A negative Double raised to 1/3 gives NaN, so each sign case takes the
                     ' cube root of the absolute value and flips the sign.
                     jl(0) = (-x(2) - Y1 ^ 0.3333333333333333 - Y2 ^ 0.3333333333333333) / (3 * x(3))
@@ -276,16 +276,18 @@ Module CurveFitter
         ' Widening the range past the observed extremes keeps the log argument finite at the
         ' highest and lowest points.
         sjg(1) = pb(0) + 0.05
-        If pb(2) < 0.1 Then
+        If pb(2) < 0.1 And pb(2) > 0.0001 Then
             sjg(2) = 0.0001
         Else
             sjg(2) = pb(2) - 0.05
         End If
         sjg = EstimateInitialParameters(xh, yh, sjg)
-        Dim gs#(n)
+        Dim gs#(n), qsjg#()
         rpmc = 0
-        ' Iteration stops at the first pass whose R² does not beat the best so far.
+        ' Iteration stops at the first pass whose R² does not beat the best so far, and keeps
+        ' the parameters of the best pass.
         For j = 0 To 1000
+            qsjg = sjg
             sjg = scanshuxh(xh, yh, sjg)
             For i = 0 To n
                 If sjg(4) >= 0 Then
@@ -294,9 +296,10 @@ Module CurveFitter
                     gs(i) = (sjg(1) - sjg(2)) / (1 + 1 / (xh(i) / sjg(3)) ^ (-sjg(4))) + sjg(2)
                 End If
             Next i
-            If rpmc < Math.Abs(ComputeRSquared(yh, gs)) Then
+            If rpmc < ComputeRSquared(yh, gs) Then
                 rpmc = ComputeRSquared(yh, gs)
             Else
+                sjg = qsjg
                 Exit For
             End If
         Next j

@@ -130,7 +130,7 @@ Module niheyunsuan
                         End If
                     Else
 
-                        If Result.DataGridView4(lie, hang).Value > xishu(2) Then    '筛选
+                        If Result.DataGridView4(lie, hang).Value >= xishu(2) Then    '筛选
                             Result.nongdu(hang, lie) = "+0.000"
                         ElseIf Result.DataGridView4(lie, hang).Value <= xishu(1) Then
                             Result.nongdu(hang, lie) = "-0.000"
@@ -289,10 +289,10 @@ Module niheyunsuan
                             aa(0) = aa(0) - Result.DataGridView4(lie, hang).Value
                             xishu1 = CurveFitter.shengjin(aa)
                             For I = 0 To 2
-                                ' A root is kept when, rounded to a whole number, it lies within
-                                ' this segment's concentration range. Only the inner loop exits
-                                ' here; panduan then ends the segment loop.
-                                If Format(xishu1(I), "0") >= stdd(0, N - 1) And Format(xishu1(I), "0") <= stdd(0, N) Then
+                                ' A root is kept when, rounded to the four decimals the tables
+                                ' show, it lies within this segment's concentration range. Only
+                                ' the inner loop exits here; panduan then ends the segment loop.
+                                If Format(xishu1(I), "0.0000") >= stdd(0, N - 1) And Format(xishu1(I), "0.0000") <= stdd(0, N) Then
                                     x = xishu1(I)  '遍历选择符合数
                                     panduan = True
                                     Exit For         '退出多个循环
@@ -400,9 +400,9 @@ Module niheyunsuan
             For lie = 0 To 11
                 If Not IsNothing(Result.info(hang, lie)) Then  '在反算
                     y = Result.DataGridView4(lie, hang).Value
-                    ' Above blk, y/(blk - y) is negative and has no logarithm, so a marker is
-                    ' stored.
-                    If y > blk Then
+                    ' At or above blk, y/(blk - y) is infinite or negative and has no logarithm,
+                    ' so a marker is stored.
+                    If y >= blk Then
                         x = "+-0.000"
                     Else
                         ' Natural log of the logit, then a base-10 power back to concentration.
@@ -416,14 +416,18 @@ Module niheyunsuan
     End Sub
 
     Public Sub loglogit(ByVal xishu() As Double, blk As Double)
-        Dim x As Double
+        Dim x As String
         Dim y As Double
         For hang = 0 To 7 'S1 到 S8的浓度
             For lie = 0 To 11
                 If Not IsNothing(Result.info(hang, lie)) Then  '在反算
                     y = Result.DataGridView4(lie, hang).Value
-                    ' Base-10 log of the logit, then a natural exponential back to concentration.
-                    x = Exp((Log10(y / (blk - y)) - xishu(0)) / xishu(1))
+                    If y >= blk Then
+                        x = "+-0.000"
+                    Else
+                        ' Base-10 log of the logit, then a natural exponential back to concentration.
+                        x = Exp((Log10(y / (blk - y)) - xishu(0)) / xishu(1))
+                    End If
                     Result.nongdu(hang, lie) = x
                 End If
             Next

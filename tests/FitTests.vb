@@ -76,6 +76,22 @@ Public Class FitTests
                        Assert.True(Math.Abs(CDbl(r.nongdu(3, 0)) - 3) < 3 * f.Within, "fit " & f.Choice & " gave " & r.nongdu(3, 0))
                    End Sub)
         Next
+        Ui.Run(Sub()
+                   ' 四参数方程 with a standard whose OD is 0.
+                   Dim r = Plate(Function(c) 2 * c / (c + 5), {0, 1, 2, 4, 8, 16}, 0.75)
+                   Assert.Empty(Fit(r, 7))
+                   Assert.InRange(CDbl(r.nongdu(3, 0)), 2.9, 3.1)
+                   ' Standards that a 四参数方程 pass fails on: the fit of the best pass stays.
+                   Dim ods = {0.163, 0.632, 0.729, 1.211, 1.481}
+                   r = Plate(Function(c) ods(Array.IndexOf(Concentrations, c)), Concentrations, 0.9)
+                   Assert.Empty(Fit(r, 7))
+                   Assert.StartsWith("相关系数： 0.97", r.Label2.Text)
+                   Assert.InRange(CDbl(r.nongdu(3, 0)), 4, 8)
+                   ' 三次样条插值 with standards at 0 and below 1: the OD lies between those at 0.1 and 0.2.
+                   r = Plate(Function(c) 2 * c / (c + 0.05), {0, 0.1, 0.2, 0.4, 0.8}, 1.5)
+                   Assert.Empty(Fit(r, 8))
+                   Assert.InRange(CDbl(r.nongdu(3, 0)), 0.1, 0.2)
+               End Sub)
     End Sub
     <Fact>
     Public Sub LogitLog_NeedsABlankWithTheHighestOD()
@@ -133,6 +149,10 @@ Public Class FitTests
                    r.info(7, 11) = "blk"
                    r.DataGridView4(11, 7).Value = "2"
                    Assert.Empty(Fit(r, 5))
+                   Assert.Equal("+-0.000", r.nongdu(3, 0))
+                   ' Log-Logit back-calculation of a well at the blank's OD.
+                   r.DataGridView4(0, 3).Value = "2"
+                   niheyunsuan.loglogit({0, 1}, 2)
                    Assert.Equal("+-0.000", r.nongdu(3, 0))
                End Sub)
     End Sub

@@ -16,6 +16,14 @@ Public Class ModuleTests
         ' A zero entry counts as a root only when the constant term was not zero: then the other two compete.
         Assert.Equal(7.0, CDbl(niheyunsuan.XSHENGJIN({0, 2, 7}, 6, True)))
         Assert.Equal(2.0, CDbl(niheyunsuan.XSHENGJIN({0, 2, 7}, 0.5, True)))
+        ' x³ + 1 has the one real root -1.
+        Assert.Equal(-1.0, CurveFitter.shengjin({1, 0, 0, 1})(0), 9)
+    End Sub
+
+    <Fact>
+    Public Sub Spline_OneCubicPerIntervalBetweenItsStandards()
+        ' Four standards make three intervals.
+        Assert.Equal(3, CurveFitter.santy({{1, 2, 4, 8}, {0.1, 0.3, 0.5, 0.9}}).GetLength(1))
     End Sub
 
     <Fact>
