@@ -188,6 +188,11 @@ Module curvefit
                 Next
                 dr.DrawLines(Pens.Red, p)
             End If
+            dr.Dispose()
+            c.Dispose()
+            c1.Dispose()
+            f1.Dispose()
+            If .PictureBox1.Image IsNot Nothing Then .PictureBox1.Image.Dispose()
             .PictureBox1.Image = ts
         End With
     End Sub
