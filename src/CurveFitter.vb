@@ -6,7 +6,7 @@ Module CurveFitter
     ''' with m = 2 give coef = {4, 2}, which is y = 4 + 2(x-2).
     ''' </summary>
     Public Function Iapcir(ByVal X() As Double, ByVal Y() As Double, ByVal m As Integer)
-        Dim j%, k%, n#, d#, l#, c#, s#, h#, g#, i%, coef#(), r#, o#, result#()
+        Dim j%, k%, n#, d#, l#, s#, h#, g#, i%, coef#(), r#, result#()
         Dim v%, w%
         Dim dta(19) As Double
         Dim rr(19) As Double
@@ -26,12 +26,10 @@ Module CurveFitter
         If m > 20 Then m = 20
         r = 0
         For i = 0 To k - 1
-            o = o + X(i)
-            r = r + X(i) / (1 * k)
+            r = r + X(i) / k
         Next i
-        o = o / k
         t(0) = 1
-        s = 1 * k
+        s = k
         h = 0
         g = 0
         For i = 0 To k - 1
@@ -210,7 +208,7 @@ Module CurveFitter
             ' unknown. The solution overwrites the last column of the caller's array.
             fcz(s, k1) = 2 * fcz(s, k1) - h
         Next s
-        ReDim a(k1 - 1 + 1)
+        ReDim a(k1)
         For t = 0 To k1 - 1
             a(t) = fcz(t, k1)
         Next t
@@ -240,13 +238,13 @@ Module CurveFitter
                 If Y1 >= 0 And Y2 >= 0 Then
                     ' A negative Double raised to 1/3 gives NaN, so each sign case takes the
                     ' cube root of the absolute value and flips the sign.
-                    jl(0) = (-x(2) - Y1 ^ 0.3333333333333333 - Y2 ^ 0.3333333333333333) / (3 * x(3))
+                    jl(0) = (-x(2) - Y1 ^ (1 / 3) - Y2 ^ (1 / 3)) / (3 * x(3))
                 ElseIf Y1 < 0 And Y2 > 0 Then
-                    jl(0) = (-x(2) + (-Y1) ^ 0.3333333333333333 - Y2 ^ 0.3333333333333333) / (3 * x(3))
+                    jl(0) = (-x(2) + (-Y1) ^ (1 / 3) - Y2 ^ (1 / 3)) / (3 * x(3))
                 ElseIf Y1 > 0 And Y2 < 0 Then
-                    jl(0) = (-x(2) - Y1 ^ 0.3333333333333333 + (-Y2) ^ 0.3333333333333333) / (3 * x(3))
+                    jl(0) = (-x(2) - Y1 ^ (1 / 3) + (-Y2) ^ (1 / 3)) / (3 * x(3))
                 Else
-                    jl(0) = (-x(2) + (-Y1) ^ 0.3333333333333333 + (-Y2) ^ 0.3333333333333333) / (3 * x(3))
+                    jl(0) = (-x(2) + (-Y1) ^ (1 / 3) + (-Y2) ^ (1 / 3)) / (3 * x(3))
                 End If
             ElseIf dlt = 0 Then
                 jl(0) = (-x(2) / x(3)) + c / k
@@ -371,7 +369,6 @@ Module CurveFitter
         ReDim Y1(n)
         jcfwzt = maxmin(y)
         ReDim pdjc(4)
-        xx = -1
         axfwzt(0) = 0
         ' Only A and D take the Gauss-Newton step, scaled by 2, 1, 1/2, down to 1/2^100. C and
         ' B are then re-estimated from the linearisation rather than stepped.
