@@ -147,11 +147,11 @@ Module Module1
             Case 8
                 ' vbNewLine is CR LF, so the token must sit on its own CRLF-terminated line
                 ' directly after "-END-".
-                str = "" & "-END-" & vbNewLine & "[0-9a-zA-Z]{1,}" & vbNewLine & ""
+                str = "-END-" & vbNewLine & "[0-9a-zA-Z]{1,}" & vbNewLine
                 Dim ts As New System.Text.RegularExpressions.Regex(str)
                 If ts.IsMatch(shuju) = True Then
                     t = ts.Match(shuju).Value
-                    t = Replace(t, "" & "-END-" & vbNewLine & "", "")
+                    t = Replace(t, "-END-" & vbNewLine, "")
                 End If
         End Select
 
@@ -167,8 +167,7 @@ Module Module1
         ' Characters outside ASCII become '?' before hashing.
         byteSource = New System.Text.ASCIIEncoding().GetBytes(InputString)
 
-        byteHash = CType(CryptoConfig.CreateFromName("MD5"),  _
-                        System.Security.Cryptography.HashAlgorithm).ComputeHash(byteSource)
+        byteHash = CType(CryptoConfig.CreateFromName("MD5"), HashAlgorithm).ComputeHash(byteSource)
 
         For i = 0 To 15
             ' Hex drops leading zeros, so a byte such as 0x0A adds only "a" and the result can be
