@@ -555,7 +555,7 @@ Public Class Result
             MsgBox("源文件已被修改！不可识别！")
             Exit Sub
         End If
-        lines = System.Linq.Enumerable.ToArray(System.IO.File.ReadLines(OpenFileDialog1.FileName))
+        lines = System.IO.File.ReadAllLines(OpenFileDialog1.FileName)
         TextBox1.Text = Replace(lines(1), "Name:", "")
         TextBox2.Text = Replace(lines(2), "Lot:", "")
         TextBox3.Text = Replace(lines(3), "LabDate:", "")
@@ -627,10 +627,8 @@ Public Class Result
             iSw = New System.IO.StreamWriter(str, False)
             iSw.NewLine = vbNewLine
             Dim k As Integer = 0
-            Dim td As String
 
             While k <= 27
-                td = k.ToString()
                 iSw.WriteLine(iff(k))
                 iSw.Flush()
                 k += 1
@@ -660,11 +658,11 @@ Public Class Result
         Dim s As String = System.Windows.Forms.Clipboard.GetText()
         If String.IsNullOrEmpty(s) Then
         Else
-            s = s.Replace(Chr(13) & Chr(10), Chr(10))
-            s = s.Replace(Chr(13), Chr(10))
-            s = s.TrimEnd(Chr(10))
+            s = s.Replace(vbCrLf, vbLf)
+            s = s.Replace(vbCr, vbLf)
+            s = s.TrimEnd(vbLf)
 
-            Dim rows() As String = s.Split(Chr(10))
+            Dim rows() As String = s.Split(vbLf)
             Dim cellArrs() As String
             Dim maxRowsCanPaste, maxColumnsCanPaste As Byte
             ' 取得能粘多少行  
@@ -674,7 +672,7 @@ Public Class Result
                 maxRowsCanPaste = 8 - dgv.CurrentCell.RowIndex
             End If
             For i As Integer = 0 To maxRowsCanPaste - 1
-                cellArrs = rows(i).Split(Chr(9))
+                cellArrs = rows(i).Split(vbTab)
                 ' 取得能粘多少单元格  
                 If cellArrs.Length <= (12 - dgv.CurrentCell.ColumnIndex) Then
                     maxColumnsCanPaste = cellArrs.Length
