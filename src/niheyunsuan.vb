@@ -106,7 +106,7 @@ Module niheyunsuan
     End Sub
 
     Public Sub sican(ByVal xishu() As Double)
-        Result.Label2.Text = "相关系数： " & CStr(xishu(0))
+        Result.Label2.Text = "相关系数： " & xishu(0)
         Dim x As Double
         For hang = 0 To 7 'S1 到 S8的浓度
             For lie = 0 To 11
@@ -256,8 +256,7 @@ Module niheyunsuan
                 idx = i
             End If
         Next
-        Dim ze As Double = shuz(0, idx)
-        Return ze
+        Return shuz(0, idx)
     End Function
 
     Public Sub InterpolateSegments(ByVal xishu(,) As Double, ByVal stdd(,) As Double)
