@@ -71,9 +71,9 @@ Module curvefit
             Dim c1 As New Pen(Brushes.CadetBlue)
             Dim f1 As Font = New Font("宋体", 10)
             Dim bkg As Single
-            Dim xxx As Single
-            Dim xx2 As Single
-            Dim idle As Integer
+            Dim power As Single
+            Dim mantissa As Single
+            Dim exponent As Integer
             Dim h As Byte
             For i = 0 To n - 1
                 Select Case ns
@@ -116,15 +116,15 @@ Module curvefit
                         dr.DrawString(bkg, f1, Brushes.Black, grid * h + 30, 365)
                     Else
 
-                        ' Labels keep three significant digits: 1234 gives idle 3, xx2 1.23 and
-                        ' the text 1230. Exponents outside -2..3 print in the form 1.23E4.
-                        idle = Int(Math.Log10(bkg))
-                        xxx = 10 ^ idle
-                        xx2 = Format(bkg / xxx, "0.00")
-                        If idle > -3 And idle <= 3 Then
-                            dr.DrawString(xx2 * xxx, f1, Brushes.Black, grid * h + 30, 365)
+                        ' Labels keep three significant digits: 1234 gives exponent 3, mantissa
+                        ' 1.23 and the text 1230. Exponents outside -2..3 print in the form 1.23E4.
+                        exponent = Int(Math.Log10(bkg))
+                        power = 10 ^ exponent
+                        mantissa = Format(bkg / power, "0.00")
+                        If exponent > -3 And exponent <= 3 Then
+                            dr.DrawString(mantissa * power, f1, Brushes.Black, grid * h + 30, 365)
                         Else
-                            dr.DrawString(xx2 & "E" & idle, f1, Brushes.Black, grid * h + 30, 365)
+                            dr.DrawString(mantissa & "E" & exponent, f1, Brushes.Black, grid * h + 30, 365)
                         End If
                     End If
                 End If
@@ -146,14 +146,14 @@ Module curvefit
                     If bkg = 0 Then
                         dr.DrawString(bkg, f1, Brushes.Black, 0, 355 - grid1 * h)
                     Else
-                        idle = Int(Math.Log10(bkg))
-                        xxx = 10 ^ idle
-                        xx2 = Format((bkg / xxx), "0.00")
-                        If idle > -3 And idle <= 3 Then
+                        exponent = Int(Math.Log10(bkg))
+                        power = 10 ^ exponent
+                        mantissa = Format((bkg / power), "0.00")
+                        If exponent > -3 And exponent <= 3 Then
 
-                            dr.DrawString(xx2 * xxx, f1, Brushes.Black, 0, 355 - grid1 * h)
+                            dr.DrawString(mantissa * power, f1, Brushes.Black, 0, 355 - grid1 * h)
                         Else
-                            dr.DrawString(xx2 & "E" & idle, f1, Brushes.Black, 0, 355 - grid1 * h)
+                            dr.DrawString(mantissa & "E" & exponent, f1, Brushes.Black, 0, 355 - grid1 * h)
                         End If
                     End If
                 End If
@@ -171,19 +171,19 @@ Module curvefit
                 ' bds(0)+x*bds(1). Fits 2 and 3 also subtract edge1 so the line matches the
                 ' shifted points.
                 For i = 1 To 860
-                    p(i - 1).X = (i) + 40
+                    p(i - 1).X = i + 40
                     p(i - 1).Y = 360 - ((bds(0) + (i * v + edge) * bds(1)) / v1)
                 Next
                 dr.DrawLines(Pens.Red, p)
             ElseIf ns = 2 Then
                 For i = 1 To 860
-                    p(i - 1).X = (i) + 40
+                    p(i - 1).X = i + 40
                     p(i - 1).Y = 360 - ((bds(0) + (i * v + edge) * bds(1) - edge1) / v1)
                 Next
                 dr.DrawLines(Pens.Red, p)
             ElseIf ns = 3 Then
                 For i = 1 To 860
-                    p(i - 1).X = (i) + 40
+                    p(i - 1).X = i + 40
                     p(i - 1).Y = 360 - ((bds(0) + (i * v + edge) * bds(1) - edge1) / v1)
                 Next
                 dr.DrawLines(Pens.Red, p)
