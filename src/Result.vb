@@ -537,7 +537,7 @@ Public Class Result
         MonthCalendar1.Visible = False
     End Sub
     Private Sub 打开ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打开ToolStripMenuItem.Click
-        Dim lines(), sold(), str, th0, othstr As String, arr(25) As String
+        Dim lines(), odRow(), str, th0, othstr As String, layoutRow(25) As String
         Dim sr As System.IO.TextReader
         On Error Resume Next
         OpenFileDialog1.FileName = ""
@@ -562,11 +562,11 @@ Public Class Result
         Unit = Replace(lines(4), "Union:", "")
         ComboBox1.SelectedIndex = Replace(lines(26), "Curve:", "")
         For i As Byte = 0 To 7
-            sold = lines(i + 8).Split(vbTab)
-            arr = lines(i + 17).Split(vbTab)
+            odRow = lines(i + 8).Split(vbTab)
+            layoutRow = lines(i + 17).Split(vbTab)
             For j = 1 To 12
-                info(i, j - 1) = Replace(arr(j), "-", vbLf)
-                DataGridView4(j - 1, i).Value = sold(j)
+                info(i, j - 1) = Replace(layoutRow(j), "-", vbLf)
+                DataGridView4(j - 1, i).Value = odRow(j)
             Next
         Next
         For i As Byte = 0 To 7
